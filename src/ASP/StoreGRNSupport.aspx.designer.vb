@@ -7,6 +7,7 @@ Imports System.Web.UI.HtmlControls
 Namespace ASP
 Public Class pharmacystore_storegrnsupport_aspx
     Inherits Global.PharmacyStore_StoreGRNSupport
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
@@ -43,7 +44,7 @@ Public Class pharmacystore_storegrnsupport_aspx
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent1(ByVal parent As Control)
         Dim parser As IParserAccessor = parent
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 6080, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(306, 1068, True))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -84,7 +85,7 @@ Public Class pharmacystore_storegrnsupport_aspx
     Private Sub __BuildControl__control3(ByVal parent As Control)
         Dim selectAll As CheckBox
         Dim parser As IParserAccessor = parent
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6080, 772, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1982, 254, True))
         selectAll = Me.__BuildControl__control4()
         parser.AddParsedSubObject(selectAll)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </th>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                </thead>" & vbCrLf & "                        "))
@@ -250,7 +251,7 @@ Public Class pharmacystore_storegrnsupport_aspx
     Private Sub __BuildControl__control11(ByVal parent As Control)
         Dim selectAll As CheckBox
         Dim parser As IParserAccessor = parent
-        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(6852, 922, True))
+        parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(5039, 237, True))
         selectAll = Me.__BuildControl__control12()
         parser.AddParsedSubObject(selectAll)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </th>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                </thead>" & vbCrLf & "                        "))
