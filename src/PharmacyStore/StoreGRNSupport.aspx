@@ -15,6 +15,21 @@
             padding-left: 2px;
         }
     </style>
+    <script type="text/javascript">
+        function ShowDiv(id) { document.getElementById(id).style.display = 'block'; }
+        function SetDialog() { ShowDiv('DivPopUpPendingPO'); }
+        function SetDialogViewInfo() { ShowDiv('divView'); }
+        function SetDialogConfirm() { ShowDiv('divViewconfirm'); }
+        function SetDialogItems() { ShowDiv('divItems'); }
+        document.addEventListener('click', function (e) {
+            var box = e.target;
+            if (/btnNo$/.test(box.id)) document.getElementById('divViewconfirm').style.display = 'none';
+            if (box.parentNode.className == 'SelAll') {
+                var rows = box.closest('table').querySelectorAll('input.chkboxClass');
+                for (var i = 0; i < rows.length; i++) rows[i].checked = box.checked;
+            }
+        });
+    </script>
 </asp:Content>
 <asp:Content ContentPlaceHolderID="DoctorContentPlaceHolder" runat="server">
     <asp:UpdatePanel runat="server" ID="UpdatePanel2">
@@ -27,6 +42,7 @@
                     <input id="hdnPoSlNo" runat="server" type="hidden" />
                     <asp:Repeater ID="rptPendingPO" runat="server">
                         <HeaderTemplate>
+                            <table>
                             <thead>
                                 <tr>
                                     <th>
@@ -82,6 +98,7 @@
                 <div style="height: 342px; overflow: auto;">
                     <asp:Repeater ID="rptItems" runat="server">
                         <HeaderTemplate>
+                            <table>
                             <thead>
                                 <tr>
                                     <th>
