@@ -22,6 +22,7 @@ Public Class SiteTests
         site.Open(data.StoreCounter)
 
         Dim html = site.Click("btnOrder")
+        Assert.Matches("<table>\s*<thead>\s*<tr>\s*<th>\s*Pending Purchase Order\s*<span class=""SelAll""", html)
         Assert.Contains("P-pending", html)
         Assert.DoesNotContain("P-received", html)
         Assert.Contains("SetDialog();", html)
@@ -74,6 +75,7 @@ Public Class SiteTests
 
         Dim html = site.Click("btnYes")
         Dim items = html.Substring(html.IndexOf("id=""divItems"""))
+        Assert.Matches("<table>\s*<thead>\s*<tr>\s*<th>\s*Items\s*<span class=""SelAll""", items)
         Assert.Contains("Item one", items)
         Assert.Contains("Item two", items)
         Assert.DoesNotContain("P-other", items)
