@@ -83,11 +83,9 @@ Public Class pharmacystore_storegrnsupport_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control3(ByVal parent As Control)
-        Dim selectAll As CheckBox
         Dim parser As IParserAccessor = parent
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1982, 254, True))
-        selectAll = Me.__BuildControl__control4()
-        parser.AddParsedSubObject(selectAll)
+        parser.AddParsedSubObject(Me.__BuildControl__control4())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </th>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                </thead>" & vbCrLf & "                        "))
     End Sub
 
@@ -153,18 +151,11 @@ Public Class pharmacystore_storegrnsupport_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control5(ByVal parent As Control)
-        Dim poNumber As DataBoundLiteralControl = Me.__BuildControl__control6()
-        Dim pocSlno As HtmlInputHidden
-        Dim details As DataBoundLiteralControl
-        Dim addPO As HtmlInputCheckBox
         Dim parser As IParserAccessor = parent
-        parser.AddParsedSubObject(poNumber)
-        pocSlno = Me.__BuildControl__control7()
-        parser.AddParsedSubObject(pocSlno)
-        details = Me.__BuildControl__control8()
-        parser.AddParsedSubObject(details)
-        addPO = Me.__BuildControl__control9()
-        parser.AddParsedSubObject(addPO)
+        parser.AddParsedSubObject(Me.__BuildControl__control6())
+        parser.AddParsedSubObject(Me.__BuildControl__control7())
+        parser.AddParsedSubObject(Me.__BuildControl__control8())
+        parser.AddParsedSubObject(Me.__BuildControl__control9())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                            </tr>" & vbCrLf & "                        "))
     End Sub
 
@@ -249,11 +240,9 @@ Public Class pharmacystore_storegrnsupport_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control11(ByVal parent As Control)
-        Dim selectAll As CheckBox
         Dim parser As IParserAccessor = parent
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(5039, 237, True))
-        selectAll = Me.__BuildControl__control12()
-        parser.AddParsedSubObject(selectAll)
+        parser.AddParsedSubObject(Me.__BuildControl__control12())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </th>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                </thead>" & vbCrLf & "                        "))
     End Sub
 
@@ -321,18 +310,11 @@ Public Class pharmacystore_storegrnsupport_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control13(ByVal parent As Control)
-        Dim poNumber As DataBoundLiteralControl = Me.__BuildControl__control14()
-        Dim pocSlno As HtmlInputHidden
-        Dim details As DataBoundLiteralControl
-        Dim addPO As HtmlInputCheckBox
         Dim parser As IParserAccessor = parent
-        parser.AddParsedSubObject(poNumber)
-        pocSlno = Me.__BuildControl__control15()
-        parser.AddParsedSubObject(pocSlno)
-        details = Me.__BuildControl__control16()
-        parser.AddParsedSubObject(details)
-        addPO = Me.__BuildControl__control17()
-        parser.AddParsedSubObject(addPO)
+        parser.AddParsedSubObject(Me.__BuildControl__control14())
+        parser.AddParsedSubObject(Me.__BuildControl__control15())
+        parser.AddParsedSubObject(Me.__BuildControl__control16())
+        parser.AddParsedSubObject(Me.__BuildControl__control17())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                            </tr>" & vbCrLf & "                        "))
     End Sub
 
@@ -369,41 +351,25 @@ Public Class pharmacystore_storegrnsupport_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control2(ByVal parent As Control)
-        Dim orderButton As Button
-        Dim poSlNo As HtmlInputHidden
-        Dim pendingPO As Repeater
-        Dim okButton, yesButton, noButton As HtmlInputButton
-        Dim pocSlnoLabel As Label
-        Dim items As Repeater
-        Dim selectItemButton As HtmlInputButton
         Dim parser As IParserAccessor = parent
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <div>" & vbCrLf & "                "))
-        orderButton = Me.__BuildControlbtnOrder()
-        parser.AddParsedSubObject(orderButton)
+        parser.AddParsedSubObject(Me.__BuildControlbtnOrder())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </div>" & vbCrLf & "            <div id=""DivPopUpPendingPO"" style=""display: none;"">" & vbCrLf & "                <div style=""height: 223px; overflow: auto;"">" & vbCrLf & "                    "))
-        poSlNo = Me.__BuildControlhdnPoSlNo()
-        parser.AddParsedSubObject(poSlNo)
+        parser.AddParsedSubObject(Me.__BuildControlhdnPoSlNo())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-        pendingPO = Me.__BuildControlrptPendingPO()
-        parser.AddParsedSubObject(pendingPO)
+        parser.AddParsedSubObject(Me.__BuildControlrptPendingPO())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                <table style=""width: 100%; background-color: rgb(107, 107, 107); padding: 7px;"">" & vbCrLf & "                    <tr>" & vbCrLf & "                        <td align=""center"">" & vbCrLf & "                            "))
-        okButton = Me.__BuildControlbtnOk()
-        parser.AddParsedSubObject(okButton)
+        parser.AddParsedSubObject(Me.__BuildControlbtnOk())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                </table>" & vbCrLf & "            </div>" & vbCrLf & "            <div id='divViewconfirm' style=""display: none;"">" & vbCrLf & "                Do you want to view and select the items ?" & vbCrLf & "                "))
-        yesButton = Me.__BuildControlbtnYes()
-        parser.AddParsedSubObject(yesButton)
+        parser.AddParsedSubObject(Me.__BuildControlbtnYes())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
-        noButton = Me.__BuildControlbtnNo()
-        parser.AddParsedSubObject(noButton)
+        parser.AddParsedSubObject(Me.__BuildControlbtnNo())
         parser.AddParsedSubObject(New LiteralControl(" " & vbCrLf & "            </div>" & vbCrLf & "             <div id='divView' style=""display: none;"">" & vbCrLf & "               Purchase Order No &nbsp" & vbCrLf & "                "))
-        pocSlnoLabel = Me.__BuildControllblPocSlno()
-        parser.AddParsedSubObject(pocSlnoLabel)
+        parser.AddParsedSubObject(Me.__BuildControllblPocSlno())
         parser.AddParsedSubObject(New LiteralControl(" &nbsp is pending for approval" & vbCrLf & "                           " & vbCrLf & "            </div>" & vbCrLf & "            <div id=""divItems"" style=""display: none;"">" & vbCrLf & "                <div style=""height: 342px; overflow: auto;"">" & vbCrLf & "                    "))
-        items = Me.__BuildControlrptItems()
-        parser.AddParsedSubObject(items)
+        parser.AddParsedSubObject(Me.__BuildControlrptItems())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                <table style=""width: 100%; background-color: rgb(107, 107, 107);" & vbCrLf & "                    padding: 7px;"">" & vbCrLf & "                    <tr>" & vbCrLf & "                        <td align=""center"">" & vbCrLf & "                            "))
-        selectItemButton = Me.__BuildControlbtnSelectItem()
-        parser.AddParsedSubObject(selectItemButton)
+        parser.AddParsedSubObject(Me.__BuildControlbtnSelectItem())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                </table>" & vbCrLf & "            </div>" & vbCrLf & vbCrLf & "          " & vbCrLf & "            " & vbCrLf & vbCrLf & "        "))
     End Sub
 
@@ -419,11 +385,9 @@ Public Class pharmacystore_storegrnsupport_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControlContent2(ByVal parent As Control)
-        Dim panel As UpdatePanel
         Dim parser As IParserAccessor = parent
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
-        panel = Me.__BuildControlUpdatePanel2()
-        parser.AddParsedSubObject(panel)
+        parser.AddParsedSubObject(Me.__BuildControlUpdatePanel2())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf))
     End Sub
 
