@@ -135,7 +135,7 @@ Public Class pharmacystore_storegrnsupport_aspx
     Public Sub __DataBind__control8(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-        target.SetDataBoundString(0, System.Convert.ToString(CDate(container.DataItem("POD_DATE")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, CDate(container.DataItem("POD_DATE")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
         target.SetDataBoundString(1, System.Convert.ToString(container.DataItem("SUC_NAME"), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
@@ -293,7 +293,7 @@ Public Class pharmacystore_storegrnsupport_aspx
     Public Sub __DataBind__control16(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-        target.SetDataBoundString(0, System.Convert.ToString(CDate(container.DataItem("POD_DATE")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, CDate(container.DataItem("POD_DATE")).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture))
         target.SetDataBoundString(1, System.Convert.ToString(container.DataItem("ITC_DESC"), System.Globalization.CultureInfo.CurrentCulture))
         target.SetDataBoundString(2, System.Convert.ToString(container.DataItem("bal_QTY"), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
