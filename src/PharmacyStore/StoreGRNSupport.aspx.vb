@@ -18,8 +18,7 @@ Partial Public Class PharmacyStore_StoreGRNSupport
             End If
 
         Catch ex As Exception
-            Dim _gen As New GenFunction
-            _gen.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
 
     End Sub
@@ -30,7 +29,6 @@ Partial Public Class PharmacyStore_StoreGRNSupport
 
     Private Sub PendingPurchaseOrder(MfCode As String, SupplierCode As String)
         Dim _dt As New DataTable
-        Dim stb As New Text.StringBuilder
         _dt = _PharmacyStoreBLL.GetPendingPurchaseOrderForGRN(Session("StoreCounter"), MfCode, SupplierCode)
         If Not IsNothing(_dt) Then
             If _dt.Rows.Count > 0 Then
